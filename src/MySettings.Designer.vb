@@ -42,3 +42,19 @@ Partial Friend NotInheritable Class MySettings
         End Get
     End Property
 End Class
+
+Namespace My
+
+    <Global.Microsoft.VisualBasic.HideModuleNameAttribute(), _
+     Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+     Global.System.Runtime.CompilerServices.CompilerGeneratedAttribute()> _
+    Friend Module MySettingsProperty
+
+        <Global.System.ComponentModel.Design.HelpKeywordAttribute("My.Settings")> _
+        Friend ReadOnly Property Settings() As Global.Xam.MySettings
+            Get
+                Return Global.Xam.MySettings.Default
+            End Get
+        End Property
+    End Module
+End Namespace
