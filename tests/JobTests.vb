@@ -1,7 +1,3 @@
-Imports System.Reflection
-Imports Xunit
-Imports Xam.WindowMenuBehaviors
-
 Public Class JobTests
     Private Shared Function CallProtected(name As String) As Object
         Dim app = Global.Xam.My.Application
